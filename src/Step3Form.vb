@@ -58,9 +58,10 @@ Public Class Step3Form
         Dim FolderPath As String
 
         FolderPath = TextBox1.Text
-        Dim Step5 As New Step5Form(FolderPath)
+        ' The summary shows the free space of the folder's drive in gigabytes.
+        Dim Step4 As New Step4Form(FolderPath, New IO.DriveInfo(IO.Path.GetPathRoot(IO.Path.GetFullPath(FolderPath))).AvailableFreeSpace / 1024 ^ 3)
         Me.Hide()
-        Step5.Show()
+        Step4.Show()
     End Sub
 
     Private Sub BackButton_Click(sender As Object, e As EventArgs) Handles BackButton.Click
