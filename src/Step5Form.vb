@@ -72,7 +72,7 @@ Public Class Step5Form
 
             If Not IsDotNetFramework48Installed() Then
 
-                Dim downloadUrl As String = "https://go.microsoft.com/fwlink/?LinkId=2085155"
+                Dim downloadUrl As String = My.Settings.DotNetFrameworkDownloadUrl
                 Dim folderPath As String = "C:\CYRIVO\Temp"
                 Dim fileName As String = "ndp48-web.exe"
 
@@ -88,7 +88,7 @@ Public Class Step5Form
             End If
 
             If Not IsVCRedistx64Installed() Then
-                Dim downloadUrl As String = "https://aka.ms/vs/17/release/vc_redist.x64.exe"
+                Dim downloadUrl As String = My.Settings.VCRedistDownloadUrl
                 Dim folderPath As String = "C:\CYRIVO\Temp"
                 Dim fileName As String = "VC_redist.x64.exe"
 
@@ -103,7 +103,7 @@ Public Class Step5Form
                 ProgressBar1.Value = 50
             End If
             'Copy BW2Startup.exe to the installation folder
-            downloadTasks.Add(DownloadFileAsync("https://updates.example/updates/cyrivo/setup/BW2Startup.exe", Path.Combine(InstallFolder, "BW2Startup.exe")))
+            downloadTasks.Add(DownloadFileAsync(My.Settings.BW2StartupDownloadUrl, Path.Combine(InstallFolder, "BW2Startup.exe")))
             ProgressBar1.Value = 100
             Await Task.WhenAll(downloadTasks)
 

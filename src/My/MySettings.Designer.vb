@@ -43,6 +43,33 @@ Namespace My
                 Return defaultInstance
             End Get
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://go.microsoft.com/fwlink/?LinkId=2085155")> _
+        Public ReadOnly Property DotNetFrameworkDownloadUrl() As String
+            Get
+                Return CType(Me("DotNetFrameworkDownloadUrl"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://aka.ms/vs/17/release/vc_redist.x64.exe")> _
+        Public ReadOnly Property VCRedistDownloadUrl() As String
+            Get
+                Return CType(Me("VCRedistDownloadUrl"), String)
+            End Get
+        End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+         Global.System.Configuration.DefaultSettingValueAttribute("https://updates.example/updates/cyrivo/setup/BW2Startup.exe")> _
+        Public ReadOnly Property BW2StartupDownloadUrl() As String
+            Get
+                Return CType(Me("BW2StartupDownloadUrl"), String)
+            End Get
+        End Property
     End Class
 End Namespace
 
