@@ -1,0 +1,110 @@
+Imports System.IO
+Imports System.Threading
+Imports CyvoLin
+
+' Job 5: Installation Progress, with its downloads served from this machine.
+Public Class InstallTests
+    Inherits WizardTest
+    Implements IClassFixture(Of DownloadServer)
+
+    Private ReadOnly server As DownloadServer
+
+    Public Sub New(server As DownloadServer)
+        Me.server = server
+        Dim settings = Global.CyvoLin.My.MySettings.Default
+        settings("DotNetFrameworkDownloadUrl") = server.Address & "ndp48-web.exe"
+        settings("VCRedistDownloadUrl") = server.Address & "VC_redist.x64.exe"
+        settings("BW2StartupDownloadUrl") = server.Address & "BW2Startup.exe"
+    End Sub
+
+    <Theory, InlineData(False), InlineData(True)>
+    Sub Install_gets_what_is_missing_and_opens_Installation_Successful(prerequisitesPresent As Boolean)
+        SetPrerequisites(If(prerequisitesPresent, CObj(528040), Nothing), If(prerequisitesPresent, CObj(1), Nothing))
+        For Each installer In Directory.GetFiles("/CYRIVO/Temp")
+            File.Delete(installer)
+        Next
+        Dim folder = Path.Combine(Home, "BW2")
+        Dim summary As New Step4Form(folder, 0)
+        summary.Show()
+        summary.NextButton.PerformClick()
+
+        Assert.True(WaitFor(Function() Showing(Of Step6Form)() IsNot Nothing))
+        Assert.Equal(folder, Showing(Of Step6Form)().InstallFolder)
+        Assert.Null(Showing(Of Step5Form)())
+        Assert.NotEqual(prerequisitesPresent, File.Exists("/CYRIVO/Temp/ndp48-web.exe"))
+        Assert.NotEqual(prerequisitesPresent, File.Exists("/CYRIVO/Temp/VC_redist.x64.exe"))
+        Assert.True(Step3Form.IsDotNetFramework48Installed())
+        Assert.True(Step3Form.IsVCRedistx64Installed())
+        Assert.True(File.Exists(Path.Combine(folder, "BW2Startup.exe")))
+        Dim startMenu = Path.Combine(Home, ".config", "Microsoft\Windows\Start Menu\Programs\CYRIVO.lnk")
+        Assert.Equal($"TargetPath={folder}/BW2Startup.exe{vbLf}WorkingDirectory={folder}{vbLf}Arguments=-runas{vbLf}", File.ReadAllText(startMenu))
+    End Sub
+
+    <Fact>
+    Sub A_download_answered_with_an_error_names_the_address_and_the_status_code()
+        SetPrerequisites(528040, 1)
+        Dim address = server.Address & "missing/BW2Startup.exe"
+        Global.CyvoLin.My.MySettings.Default("BW2StartupDownloadUrl") = address
+        Dim progress As New Step5Form(Path.Combine(Home, "BW2"))
+        Dim messageLoop As New MessageLoopErrors
+        SynchronizationContext.SetSynchronizationContext(messageLoop)
+        progress.Show()
+
+        Assert.True(WaitFor(Function() messageLoop.Caught IsNot Nothing))
+        Assert.Contains($"Failed to download file from {address}. Status code: NotFound", messageLoop.Caught.Message)
+        Assert.Null(Showing(Of Step6Form)())
+    End Sub
+
+    ' On Windows an exception of an Async Sub event handler reaches the message loop, which shows it;
+    ' Mono drops it. This context hands the continuations on to the forms' own and keeps the error.
+    Private Class MessageLoopErrors
+        Inherits SynchronizationContext
+
+        Public Caught As Exception
+        Private ReadOnly forms As New WindowsFormsSynchronizationContext
+
+        Public Overrides Sub Post(callback As SendOrPostCallback, state As Object)
+            forms.Post(Sub(s)
+                           Try
+                               callback(s)
+                           Catch ex As Exception
+                               Caught = ex
+                           End Try
+                       End Sub, state)
+        End Sub
+    End Class
+End Class
+
+' Job 6: Finish on Installation Successful.
+Public Class FinishTests
+    Inherits WizardTest
+
+    <Theory>
+    <InlineData(True, True, True)>
+    <InlineData(False, False, True)>
+    <InlineData(True, True, False)>
+    Sub Finish_makes_the_desktop_shortcut_and_starts_BW2_as_ticked(desktopShortcut As Boolean, startBW2 As Boolean, folderPresent As Boolean)
+        Dim folder = Path.Combine(Home, "BW2")
+        If folderPresent Then
+            Directory.CreateDirectory(folder)
+            File.Copy(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "WindowsStandIns.exe"), Path.Combine(folder, "BW2Startup.exe"))
+        End If
+        Assert.True(RunsToTheEnd(Function() New Step6Form(folder), Sub(finish)
+                                                                       finish.CheckBox2.Checked = desktopShortcut
+                                                                       finish.CheckBox1.Checked = startBW2
+                                                                       finish.FinishButton.PerformClick()
+                                                                   End Sub))
+
+        Dim shortcut = Path.Combine(Home, "Desktop", "BW2.lnk")
+        Assert.Equal(desktopShortcut, File.Exists(shortcut))
+        If desktopShortcut Then Assert.StartsWith($"TargetPath={folder}/BW2Startup.exe{vbLf}", File.ReadAllText(shortcut))
+        Dim log = Path.Combine(folder, "BW2Startup.log")
+        If startBW2 AndAlso folderPresent Then
+            Assert.True(WaitFor(Function() File.Exists(log) AndAlso File.ReadAllText(log).EndsWith(vbLf)))
+            Assert.Equal(folder & " " & vbLf, File.ReadAllText(log))
+        Else
+            Thread.Sleep(3000)
+            Assert.False(File.Exists(log))
+        End If
+    End Sub
+End Class
