@@ -80,8 +80,8 @@ Public Class FinishTests
     Inherits WizardTest
 
     <Theory>
-    <InlineData(True, True, True)>
-    <InlineData(False, False, True)>
+    <InlineData(True, False, True)>
+    <InlineData(False, True, True)>
     <InlineData(True, True, False)>
     Sub Finish_makes_the_desktop_shortcut_and_starts_BW2_as_ticked(desktopShortcut As Boolean, startBW2 As Boolean, folderPresent As Boolean)
         Dim folder = Path.Combine(Home, "BW2")
