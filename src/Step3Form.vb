@@ -84,26 +84,28 @@ Public Class Step3Form
     End Sub
 
     Public Shared Function IsDotNetFramework48Installed() As Boolean
-        Dim netKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\NET Framework Setup\NDP\v4\Full")
+        Using netKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\NET Framework Setup\NDP\v4\Full")
 
-        ' A missing Release value converts to 0 and counts as not installed; any value at or above
-        ' the threshold passes, so later releases also count.
-        If netKey IsNot Nothing AndAlso Convert.ToInt32(netKey.GetValue("Release")) >= 528040 Then
-            Return True
-        Else
-            Return False
-        End If
+            ' A missing Release value converts to 0 and counts as not installed; any value at or above
+            ' the threshold passes, so later releases also count.
+            If netKey IsNot Nothing AndAlso Convert.ToInt32(netKey.GetValue("Release")) >= 528040 Then
+                Return True
+            Else
+                Return False
+            End If
+        End Using
     End Function
 
     Public Shared Function IsVCRedistx64Installed() As Boolean
-        Dim vcKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\VisualStudio\14.0\VC\Runtimes\x64")
+        Using vcKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\VisualStudio\14.0\VC\Runtimes\x64")
 
-        ' Only an Installed value of exactly 1 counts; a missing value converts to 0.
-        If vcKey IsNot Nothing AndAlso Convert.ToInt32(vcKey.GetValue("Installed")) = 1 Then
-            Return True
-        Else
-            Return False
-        End If
+            ' Only an Installed value of exactly 1 counts; a missing value converts to 0.
+            If vcKey IsNot Nothing AndAlso Convert.ToInt32(vcKey.GetValue("Installed")) = 1 Then
+                Return True
+            Else
+                Return False
+            End If
+        End Using
     End Function
 
     Private Sub ExitButton_Click(sender As Object, e As EventArgs) Handles ExitButton.Click

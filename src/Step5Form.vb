@@ -28,24 +28,26 @@ Public Class Step5Form
         shortcut.Save()
     End Sub
     Public Shared Function IsDotNetFramework48Installed() As Boolean
-        Dim ndpKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\NET Framework Setup\NDP\v4\Full")
-        If ndpKey IsNot Nothing Then
-            Dim releaseKey As Integer = Convert.ToInt32(ndpKey.GetValue("Release"))
-            If releaseKey >= 528040 Then
-                Return True
+        Using ndpKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\NET Framework Setup\NDP\v4\Full")
+            If ndpKey IsNot Nothing Then
+                Dim releaseKey As Integer = Convert.ToInt32(ndpKey.GetValue("Release"))
+                If releaseKey >= 528040 Then
+                    Return True
+                End If
             End If
-        End If
+        End Using
 
         Return False
     End Function
     Public Shared Function IsVCRedistx64Installed() As Boolean
-        Dim regKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\VisualStudio\14.0\VC\Runtimes\x64")
-        If regKey IsNot Nothing Then
-            Dim installedValue As Integer = Convert.ToInt32(regKey.GetValue("Installed"))
-            If installedValue = 1 Then
-                Return True
+        Using regKey As RegistryKey = Registry.LocalMachine.OpenSubKey("SOFTWARE\Microsoft\VisualStudio\14.0\VC\Runtimes\x64")
+            If regKey IsNot Nothing Then
+                Dim installedValue As Integer = Convert.ToInt32(regKey.GetValue("Installed"))
+                If installedValue = 1 Then
+                    Return True
+                End If
             End If
-        End If
+        End Using
 
         Return False
     End Function
@@ -104,8 +106,8 @@ Public Class Step5Form
             End If
             'Copy BW2Startup.exe to the installation folder
             downloadTasks.Add(DownloadFileAsync(My.Settings.BW2StartupDownloadUrl, Path.Combine(InstallFolder, "BW2Startup.exe")))
-            ProgressBar1.Value = 100
             Await Task.WhenAll(downloadTasks)
+            ProgressBar1.Value = 100
 
             Const shortcutName As String = "CYRIVO.lnk"
             Dim shortcutPath As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "Microsoft\Windows\Start Menu\Programs\" & shortcutName)
@@ -119,7 +121,7 @@ Public Class Step5Form
             step6.Show()
 
         Catch ex As Exception
-            Throw New Exception(ex.ToString)
+            MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
 
 

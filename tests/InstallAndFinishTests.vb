@@ -1,4 +1,5 @@
 Imports System.IO
+Imports System.Reflection
 Imports System.Threading
 Imports CyvoLin
 
@@ -41,38 +42,30 @@ Public Class InstallTests
     End Sub
 
     <Fact>
-    Sub A_download_answered_with_an_error_names_the_address_and_the_status_code()
+    Sub A_download_answered_with_an_error_shows_a_message_with_the_address_and_the_status_code()
         SetPrerequisites(528040, 1)
         Dim address = server.Address & "missing/BW2Startup.exe"
         Global.CyvoLin.My.MySettings.Default("BW2StartupDownloadUrl") = address
         Dim progress As New Step5Form(Path.Combine(Home, "BW2"))
-        Dim messageLoop As New MessageLoopErrors
-        SynchronizationContext.SetSynchronizationContext(messageLoop)
+        ' The message box runs a loop of its own on this thread; this timer ticks in it, reads the
+        ' message (Mono's message box keeps it in msgbox_text) and closes the box.
+        Dim message As String = Nothing
+        Dim watch As New System.Windows.Forms.Timer With {.Interval = 100}
+        AddHandler watch.Tick, Sub()
+                                   Dim box = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.GetType().Name = "MessageBoxForm")
+                                   If box Is Nothing Then Return
+                                   message = CStr(box.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(box))
+                                   box.Close()
+                               End Sub
+        watch.Start()
         progress.Show()
 
-        Assert.True(WaitFor(Function() messageLoop.Caught IsNot Nothing))
-        Assert.Contains($"Failed to download file from {address}. Status code: NotFound", messageLoop.Caught.Message)
+        Assert.True(WaitFor(Function() message IsNot Nothing))
+        watch.Dispose()
+        Assert.Equal($"Failed to download file from {address}. Status code: NotFound", message)
         Assert.Null(Showing(Of Step6Form)())
+        Assert.Same(progress, Showing(Of Step5Form)())
     End Sub
-
-    ' On Windows an exception of an Async Sub event handler reaches the message loop, which shows it;
-    ' Mono drops it. This context hands the continuations on to the forms' own and keeps the error.
-    Private Class MessageLoopErrors
-        Inherits SynchronizationContext
-
-        Public Caught As Exception
-        Private ReadOnly forms As New WindowsFormsSynchronizationContext
-
-        Public Overrides Sub Post(callback As SendOrPostCallback, state As Object)
-            forms.Post(Sub(s)
-                           Try
-                               callback(s)
-                           Catch ex As Exception
-                               Caught = ex
-                           End Try
-                       End Sub, state)
-        End Sub
-    End Class
 End Class
 
 ' Job 6: Finish on Installation Successful.
