@@ -2,7 +2,7 @@ Imports System.Globalization
 
 Public Class Step1Form
 
-    Private Sub Form1_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
+    Private Sub Step1Form_Load(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Load
         ' Matches every German culture, such as de-DE or de-CH, taken from the formatting culture.
         If CultureInfo.CurrentCulture.TwoLetterISOLanguageName = "de" Then
             BackgroundImage = My.Resources.Resources.Form1de_lg
