@@ -30,7 +30,7 @@ Partial Class Step3Form
         Me.Label1 = New System.Windows.Forms.Label()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.TextBox1 = New System.Windows.Forms.TextBox()
-        Me.Button1 = New System.Windows.Forms.Button()
+        Me.BrowseButton = New System.Windows.Forms.Button()
         Me.Label3 = New System.Windows.Forms.Label()
         Me.ExitButton = New System.Windows.Forms.Button()
         Me.NetFrameworkCheckbox = New System.Windows.Forms.CheckBox()
@@ -92,16 +92,16 @@ Partial Class Step3Form
         Me.TextBox1.Size = New System.Drawing.Size(296, 25)
         Me.TextBox1.TabIndex = 6
         '
-        'Button1
+        'BrowseButton
         '
-        Me.Button1.Font = New System.Drawing.Font("Segoe UI", 10.0!)
-        Me.Button1.Location = New System.Drawing.Point(677, 187)
-        Me.Button1.Margin = New System.Windows.Forms.Padding(35, 30, 35, 30)
-        Me.Button1.Name = "Button1"
-        Me.Button1.Size = New System.Drawing.Size(179, 25)
-        Me.Button1.TabIndex = 7
-        Me.Button1.Text = "Browse..."
-        Me.Button1.UseVisualStyleBackColor = True
+        Me.BrowseButton.Font = New System.Drawing.Font("Segoe UI", 10.0!)
+        Me.BrowseButton.Location = New System.Drawing.Point(677, 187)
+        Me.BrowseButton.Margin = New System.Windows.Forms.Padding(35, 30, 35, 30)
+        Me.BrowseButton.Name = "BrowseButton"
+        Me.BrowseButton.Size = New System.Drawing.Size(179, 25)
+        Me.BrowseButton.TabIndex = 7
+        Me.BrowseButton.Text = "Browse..."
+        Me.BrowseButton.UseVisualStyleBackColor = True
         '
         'Label3
         '
@@ -161,7 +161,7 @@ Partial Class Step3Form
         Me.Controls.Add(Me.NetFrameworkCheckbox)
         Me.Controls.Add(Me.ExitButton)
         Me.Controls.Add(Me.Label3)
-        Me.Controls.Add(Me.Button1)
+        Me.Controls.Add(Me.BrowseButton)
         Me.Controls.Add(Me.TextBox1)
         Me.Controls.Add(Me.Label2)
         Me.Controls.Add(Me.Label1)
@@ -184,7 +184,7 @@ Partial Class Step3Form
     Friend WithEvents Label1 As Label
     Friend WithEvents Label2 As Label
     Friend WithEvents TextBox1 As TextBox
-    Friend WithEvents Button1 As Button
+    Friend WithEvents BrowseButton As Button
     Friend WithEvents Label3 As Label
     Friend WithEvents ExitButton As Button
     Friend WithEvents NetFrameworkCheckbox As CheckBox

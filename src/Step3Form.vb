@@ -41,7 +41,7 @@ Public Class Step3Form
 
     End Sub
 
-    Private Sub BrowseButton_Click(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub BrowseButton_Click(sender As Object, e As EventArgs) Handles BrowseButton.Click
         Dim openFolderDialog As New FolderBrowserDialog With {
             .Description = "Select a folder"
         }
@@ -77,7 +77,7 @@ Public Class Step3Form
             Me.BackgroundImage = My.Resources.Form3de_lg
             Label1.Text = "Installationsordner auswählen"
             Label2.Text = "Um in diesem Ordner zu installieren, klicken Sie auf ""Weiter"". Um in einem anderen bestehenden Ordner zu installieren, geben Sie diesen Ordner ein oder klicken Sie auf ""Durchsuchen""."
-            Button1.Text = "Durchsuchen..."
+            BrowseButton.Text = "Durchsuchen..."
             NextButton.Text = "Weiter"
             BackButton.Text = "Zurück"
         End If

@@ -51,7 +51,7 @@ Public Class WelcomeAndFolderTests
                                         CType(dialog.CancelButton, Button).PerformClick()
                                     End If
                                 End Sub
-        folderForm.Button1.PerformClick()
+        folderForm.BrowseButton.PerformClick()
         answer.Dispose()
         Assert.Equal(If(choose, Environment.GetFolderPath(Environment.SpecialFolder.Desktop), "/opt/BW2"), folderForm.TextBox1.Text)
     End Sub
