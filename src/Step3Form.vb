@@ -49,8 +49,7 @@ Public Class Step3Form
 
         ' On cancel the text box keeps its previous path.
         If result = DialogResult.OK Then
-            Dim selectedFolder As String = openFolderDialog.SelectedPath
-            TextBox1.Text = selectedFolder
+            TextBox1.Text = openFolderDialog.SelectedPath
         End If
     End Sub
 
