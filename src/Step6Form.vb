@@ -4,7 +4,7 @@ Imports System.IO
 Public Class Step6Form
 
     Public Property InstallFolder As String
-    Public Sub New(installFolder)
+    Public Sub New(installFolder As String)
 
         ' Dieser Aufruf ist für den Designer erforderlich.
         InitializeComponent()
