@@ -29,42 +29,42 @@ Public Class Step4Form
             ' set before its AppendText; swapping the order would bold the values instead of the
             ' headings.
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Bold)
-            RichTextBox1.AppendText("Produktname:" & Chr(13) & Chr(10))
+            RichTextBox1.AppendText("Produktname:" & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Regular)
-            RichTextBox1.AppendText("BW2 Startup" & Chr(13) & Chr(10) & Chr(13) & Chr(10))
+            RichTextBox1.AppendText("BW2 Startup" & vbCrLf & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Bold)
-            RichTextBox1.AppendText("Installationsordner:" & Chr(13) & Chr(10))
+            RichTextBox1.AppendText("Installationsordner:" & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Regular)
-            RichTextBox1.AppendText(installFolder & Chr(13) & Chr(10) & Chr(13) & Chr(10))
+            RichTextBox1.AppendText(installFolder & vbCrLf & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Bold)
-            RichTextBox1.AppendText("Speicherplatzinformationen (für das Installationsziel):" & Chr(13) & Chr(10))
+            RichTextBox1.AppendText("Speicherplatzinformationen (für das Installationsziel):" & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Regular)
             ' Math.Round drops trailing zeros and the concatenation uses the current culture:
             ' 41.237 shows as "41,24GB" here and 12.5 as "12,5GB", unlike the fixed "3.00GB".
-            RichTextBox1.AppendText("Erforderlich: 3.00GB" & Chr(13) & Chr(10) & "Verfügbar: " & Math.Round(diskSpace, 2) & "GB" & Chr(13) & Chr(10) & Chr(13) & Chr(10))
+            RichTextBox1.AppendText("Erforderlich: 3.00GB" & vbCrLf & "Verfügbar: " & Math.Round(diskSpace, 2) & "GB" & vbCrLf & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Bold)
-            RichTextBox1.AppendText("Zusätzlich installierte Software:" & Chr(13) & Chr(10))
+            RichTextBox1.AppendText("Zusätzlich installierte Software:" & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Regular)
-            RichTextBox1.AppendText(".NET Framework 4.8 Runtime" & Chr(13) & Chr(10) & "Microsoft Visual C++ Redistributable X64")
+            RichTextBox1.AppendText(".NET Framework 4.8 Runtime" & vbCrLf & "Microsoft Visual C++ Redistributable X64")
 
 
         Else
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Bold)
-            RichTextBox1.AppendText("Product Name:" & Chr(13) & Chr(10))
+            RichTextBox1.AppendText("Product Name:" & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Regular)
-            RichTextBox1.AppendText("BW2 Startup" & Chr(13) & Chr(10) & Chr(13) & Chr(10))
+            RichTextBox1.AppendText("BW2 Startup" & vbCrLf & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Bold)
-            RichTextBox1.AppendText("Install Folder:" & Chr(13) & Chr(10))
+            RichTextBox1.AppendText("Install Folder:" & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Regular)
-            RichTextBox1.AppendText(installFolder & Chr(13) & Chr(10) & Chr(13) & Chr(10))
+            RichTextBox1.AppendText(installFolder & vbCrLf & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Bold)
-            RichTextBox1.AppendText("Disk Space Information (for installation target):" & Chr(13) & Chr(10))
+            RichTextBox1.AppendText("Disk Space Information (for installation target):" & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Regular)
-            RichTextBox1.AppendText("Required: 3.00GB" & Chr(13) & Chr(10) & "Available: " & Math.Round(diskSpace, 2) & "GB" & Chr(13) & Chr(10) & Chr(13) & Chr(10))
+            RichTextBox1.AppendText("Required: 3.00GB" & vbCrLf & "Available: " & Math.Round(diskSpace, 2) & "GB" & vbCrLf & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Bold)
-            RichTextBox1.AppendText("Additionally installed software:" & Chr(13) & Chr(10))
+            RichTextBox1.AppendText("Additionally installed software:" & vbCrLf)
             RichTextBox1.SelectionFont = New Font(RichTextBox1.Font, FontStyle.Regular)
-            RichTextBox1.AppendText(".NET Framework 4.8 Runtime" & Chr(13) & Chr(10) & "Microsoft Visual C++ Redistributable X64")
+            RichTextBox1.AppendText(".NET Framework 4.8 Runtime" & vbCrLf & "Microsoft Visual C++ Redistributable X64")
         End If
 
 
