@@ -73,15 +73,15 @@ Public Class Step4Form
     Private Sub NextButton_Click(sender As Object, e As EventArgs) Handles NextButton.Click
         ' This form is hidden, not closed, so it stays alive while Step5Form is shown.
         Me.Hide()
-        Dim secondForm As New Step5Form(InstallFolder)
-        secondForm.Show()
+        Dim step5 As New Step5Form(InstallFolder)
+        step5.Show()
     End Sub
 
     Private Sub BackButton_Click(sender As Object, e As EventArgs) Handles BackButton.Click
         Me.Close()
         ' A new Step3Form is created rather than an earlier one reused.
-        Dim secondForm As New Step3Form
-        secondForm.Show()
+        Dim step3 As New Step3Form
+        step3.Show()
     End Sub
 
     Private Sub ExitButton_Click(sender As Object, e As EventArgs) Handles ExitButton.Click
