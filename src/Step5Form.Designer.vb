@@ -27,7 +27,7 @@ Partial Class Step5Form
         Label1 = New Label()
         Label2 = New Label()
         Label3 = New Label()
-        FinishButton = New Button()
+        ExitButton = New Button()
         SuspendLayout()
         ' 
         ' ProgressBar1
@@ -73,16 +73,16 @@ Partial Class Step5Form
         Label3.TabIndex = 8
         Label3.Text = resources.GetString("Label3.Text")
         ' 
-        ' FinishButton
+        ' ExitButton
         ' 
-        FinishButton.Font = New Font("Segoe UI", 10F)
-        FinishButton.Location = New Point(685, 396)
-        FinishButton.Margin = New Padding(35, 30, 35, 30)
-        FinishButton.Name = "FinishButton"
-        FinishButton.Size = New Size(179, 45)
-        FinishButton.TabIndex = 9
-        FinishButton.Text = "Cancel"
-        FinishButton.UseVisualStyleBackColor = True
+        ExitButton.Font = New Font("Segoe UI", 10F)
+        ExitButton.Location = New Point(685, 396)
+        ExitButton.Margin = New Padding(35, 30, 35, 30)
+        ExitButton.Name = "ExitButton"
+        ExitButton.Size = New Size(179, 45)
+        ExitButton.TabIndex = 9
+        ExitButton.Text = "Cancel"
+        ExitButton.UseVisualStyleBackColor = True
         ' 
         ' Step5Form
         ' 
@@ -91,7 +91,7 @@ Partial Class Step5Form
         BackgroundImage = My.Resources.Resources.Form3_lg
         BackgroundImageLayout = ImageLayout.Stretch
         ClientSize = New Size(900, 480)
-        Controls.Add(FinishButton)
+        Controls.Add(ExitButton)
         Controls.Add(Label3)
         Controls.Add(Label2)
         Controls.Add(Label1)
@@ -110,5 +110,5 @@ Partial Class Step5Form
     Friend WithEvents Label1 As Label
     Friend WithEvents Label2 As Label
     Friend WithEvents Label3 As Label
-    Friend WithEvents FinishButton As Button
+    Friend WithEvents ExitButton As Button
 End Class

@@ -61,7 +61,7 @@ Public Class Step5Form
         End If
     End Sub
 
-    Private Sub FinishButton_Click(sender As Object, e As EventArgs) Handles FinishButton.Click
+    Private Sub FinishButton_Click(sender As Object, e As EventArgs) Handles ExitButton.Click
         Application.Exit()
     End Sub
     Private Async Sub Step5Form_Shown(sender As Object, e As EventArgs) Handles Me.Shown
